@@ -1,0 +1,70 @@
+Imports System.IO
+
+Module LoadJKShit
+
+    Public Sub LoadMods(ByVal path As String)
+        Dim currPath As String = path
+        frmMain.modList.Items.Clear()
+
+        Dim MyFiles() As String
+        ' GetDirectories gives full paths, and the last piece after splitting on "\" is the folder
+        ' name, e.g. "C:\JK\Mods\Foo" gives "Foo".
+        For Each File In Directory.GetDirectories(currPath)
+            'Loop through the found files and display
+            MyFiles = File.Split("\")
+            ' The staging folder is filled at launch, so it is kept out of the choices.
+            If MyFiles(UBound(MyFiles)) <> "UseTheseMods" Then
+                frmMain.modList.Items.Add(MyFiles(UBound(MyFiles)))
+            End If
+
+
+        Next
+
+    End Sub
+
+    Public Sub LoadCogs(ByVal path As String)
+        Dim currPath As String = path
+        frmMain.cogList.Items.Clear()
+
+        Dim MyFiles() As String
+        For Each File In Directory.GetDirectories(currPath)
+            'Loop through the found files and display
+            MyFiles = File.Split("\")
+            frmMain.cogList.Items.Add(MyFiles(UBound(MyFiles)))
+        Next
+
+    End Sub
+
+    Public Sub DeleteFiles(ByVal FolderPath As String)
+
+        Dim MyFolder As String = ""
+        Dim srcFolder As New System.IO.DirectoryInfo(FolderPath)
+        Dim fiArr As System.IO.FileInfo() = srcFolder.GetFiles("*.*")
+        Dim Srcfile As System.IO.FileInfo
+
+        For Each Srcfile In fiArr
+            System.IO.File.Delete(Srcfile.FullName)
+        Next
+
+    End Sub
+
+
+    Public Sub MoveFiles(ByVal FolderPath As String, ByVal DestinationFolder As String, ByVal FileTypes As String)
+        Dim MyFolder As String = ""
+        Dim srcFolder As New System.IO.DirectoryInfo(FolderPath)
+
+        'Select the files inside a folder
+        Dim fiArr As System.IO.FileInfo() = srcFolder.GetFiles("*" & FileTypes)
+        Dim Srcfile As System.IO.FileInfo
+        'copy the files one by one to the new location.
+        For Each Srcfile In fiArr
+            ' DestinationFolder must end with "\". Copy does not overwrite, so two checked folders
+            ' holding the same file name raise an IOException.
+            System.IO.File.Copy(Srcfile.FullName, DestinationFolder & Srcfile.Name)
+
+
+        Next
+
+    End Sub
+
+End Module

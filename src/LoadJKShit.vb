@@ -7,11 +7,11 @@ Module LoadJKShit
         frmMain.modList.Items.Clear()
 
         Dim MyFiles() As String
-        ' GetDirectories gives full paths, and the last piece after splitting on "\" is the folder
-        ' name, e.g. "C:\JK\Mods\Foo" gives "Foo".
+        ' GetDirectories gives full paths, and the last piece after splitting on "\" and "/" is the
+        ' folder name, e.g. "C:\JK\Mods\Foo" and Mono's "/jk\Mods\/Foo" both give "Foo".
         For Each File In Directory.GetDirectories(currPath)
             'Loop through the found files and display
-            MyFiles = File.Split("\")
+            MyFiles = File.Split("\"c, "/"c)
             ' The staging folder is filled at launch, so it is kept out of the choices.
             If MyFiles(UBound(MyFiles)) <> "UseTheseMods" Then
                 frmMain.modList.Items.Add(MyFiles(UBound(MyFiles)))
@@ -29,7 +29,7 @@ Module LoadJKShit
         Dim MyFiles() As String
         For Each File In Directory.GetDirectories(currPath)
             'Loop through the found files and display
-            MyFiles = File.Split("\")
+            MyFiles = File.Split("\"c, "/"c)
             frmMain.cogList.Items.Add(MyFiles(UBound(MyFiles)))
         Next
 

@@ -58,9 +58,9 @@ Module LoadJKShit
         Dim Srcfile As System.IO.FileInfo
         'copy the files one by one to the new location.
         For Each Srcfile In fiArr
-            ' DestinationFolder must end with "\". Copy does not overwrite, so two checked folders
-            ' holding the same file name raise an IOException.
-            System.IO.File.Copy(Srcfile.FullName, DestinationFolder & Srcfile.Name)
+            ' DestinationFolder must end with "\". Copy overwrites, so where two checked folders hold
+            ' the same file name the later folder's file is kept.
+            System.IO.File.Copy(Srcfile.FullName, DestinationFolder & Srcfile.Name, True)
 
 
         Next

@@ -8,7 +8,7 @@ Public Class frmMain
         ' and a stored empty path both take this branch.
         Dim pathExists As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "JKPATH", Nothing)
         If pathExists = "" Then
-            My.Computer.Registry.CurrentUser.CreateSubKey("HKEY_CURRENT_USER\Software\JKModCommander")
+            My.Computer.Registry.CurrentUser.CreateSubKey("Software\JKModCommander").Close()
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\JKModCommander", "WINDOWGUI", "1")
             MsgBox("Need to select folder containing jk.exe")
 
@@ -52,9 +52,8 @@ Public Class frmMain
 
 
     Private Sub btnPathSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPathSelect.Click
-        ' The dialog result is not checked, so after Cancel SelectedPath keeps its earlier value,
-        ' and that value is still shown and stored.
-        fileBrowser.ShowDialog()
+        ' After Cancel the shown and stored path stay as they are.
+        If fileBrowser.ShowDialog() <> DialogResult.OK Then Exit Sub
         jkPATH.Text = fileBrowser.SelectedPath
 
         ' The path is saved before jk.exe is looked for, so a wrong folder is remembered and

@@ -41,8 +41,8 @@ Public Class LauncherTests
         Return game
     End Function
 
-    ' Runs the action while a timer accepts each modal dialog it opens; returns their text.
-    Private Function Modal(ByVal action As Action) As String
+    ' Runs the action while a timer accepts (or closes) each modal dialog it opens; returns their text.
+    Private Function Modal(ByVal action As Action, Optional ByVal accept As Boolean = True) As String
         Dim seen As String = ""
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick,
@@ -52,7 +52,7 @@ Public Class LauncherTests
                         For Each field In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
                             If field.FieldType Is GetType(String) Then seen &= field.GetValue(f) & vbLf
                         Next
-                        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                        If accept AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                         Exit For
                     End If
                 Next
@@ -132,6 +132,11 @@ Public Class LauncherTests
         main.fileBrowser.SelectedPath = noGame
         Assert.Contains("JK.EXE is not here", Modal(AddressOf main.btnPathSelect.PerformClick))
         Assert.Equal(noGame, Registry.GetValue(Key, "JKPATH", Nothing))
+
+        main = Start(game)
+        Modal(AddressOf main.btnPathSelect.PerformClick, False)
+        Assert.Equal(game, main.jkPATH.Text)
+        Assert.Equal(game, Registry.GetValue(Key, "JKPATH", Nothing))
     End Sub
 
     <Fact>
@@ -157,10 +162,11 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub LaunchStagesTickedModsAndCogsAndStartsJk()
-        Dim game = NewGame(True, "Mods/ModA/a1.gob", "Mods/ModA/a2.gob", "Mods/ModA/read.txt", "Mods/ModB/b.gob",
+        Dim game = NewGame(True, "Mods/ModA/a1.gob", "Mods/ModA/a2.gob", "Mods/ModA/read.txt", "Mods/ModB/b.gob", "Mods/ModC/a1.gob",
                            "Cogs/CogX/x1.cog", "Cogs/CogX/x2.cog", "Mods/UseTheseMods/old.gob", "Resource/Cog/old.cog")
         Dim main = Start(game)
         main.modList.SetItemChecked(main.modList.Items.IndexOf("ModA"), True)
+        main.modList.SetItemChecked(main.modList.Items.IndexOf("ModC"), True)
         main.cogList.SetItemChecked(main.cogList.Items.IndexOf("CogX"), True)
         Dim log = LaunchLog(main, game)
         Assert.Equal({"a1.gob", "a2.gob"}, Files(Path.Combine(game, "Mods", "UseTheseMods")))

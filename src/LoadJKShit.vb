@@ -3,18 +3,17 @@ Imports System.IO
 Module LoadJKShit
 
     Public Sub LoadMods(ByVal path As String)
-        Dim currPath As String = path
         frmMain.modList.Items.Clear()
 
-        Dim MyFiles() As String
+        Dim pieces() As String
         ' GetDirectories gives full paths, and the last piece after splitting on "\" and "/" is the
         ' folder name, e.g. "C:\JK\Mods\Foo" and Mono's "/jk\Mods\/Foo" both give "Foo".
-        For Each File In Directory.GetDirectories(currPath)
+        For Each folder In Directory.GetDirectories(path)
             'Loop through the found files and display
-            MyFiles = File.Split("\"c, "/"c)
+            pieces = folder.Split("\"c, "/"c)
             ' The staging folder is filled at launch, so it is kept out of the choices.
-            If MyFiles(UBound(MyFiles)) <> "UseTheseMods" Then
-                frmMain.modList.Items.Add(MyFiles(UBound(MyFiles)))
+            If pieces(UBound(pieces)) <> "UseTheseMods" Then
+                frmMain.modList.Items.Add(pieces(UBound(pieces)))
             End If
 
 
@@ -23,21 +22,19 @@ Module LoadJKShit
     End Sub
 
     Public Sub LoadCogs(ByVal path As String)
-        Dim currPath As String = path
         frmMain.cogList.Items.Clear()
 
-        Dim MyFiles() As String
-        For Each File In Directory.GetDirectories(currPath)
+        Dim pieces() As String
+        For Each folder In Directory.GetDirectories(path)
             'Loop through the found files and display
-            MyFiles = File.Split("\"c, "/"c)
-            frmMain.cogList.Items.Add(MyFiles(UBound(MyFiles)))
+            pieces = folder.Split("\"c, "/"c)
+            frmMain.cogList.Items.Add(pieces(UBound(pieces)))
         Next
 
     End Sub
 
     Public Sub DeleteFiles(ByVal FolderPath As String)
 
-        Dim MyFolder As String = ""
         Dim srcFolder As New System.IO.DirectoryInfo(FolderPath)
         Dim fiArr As System.IO.FileInfo() = srcFolder.GetFiles("*.*")
         Dim Srcfile As System.IO.FileInfo
@@ -50,7 +47,6 @@ Module LoadJKShit
 
 
     Public Sub MoveFiles(ByVal FolderPath As String, ByVal DestinationFolder As String, ByVal FileTypes As String)
-        Dim MyFolder As String = ""
         Dim srcFolder As New System.IO.DirectoryInfo(FolderPath)
 
         'Select the files inside a folder

@@ -8,7 +8,7 @@ Module LaunchJK
 
         For i As Integer = 0 To frmMain.modList.CheckedItems.Count - 1
 
-            MoveFiles(frmMain.jkPATH.Text & "\Mods\" & frmMain.modList.CheckedItems(i).ToString() & "\", frmMain.jkPATH.Text & "\Mods\UseTheseMods\", ".gob")
+            CopyFiles(frmMain.jkPATH.Text & "\Mods\" & frmMain.modList.CheckedItems(i).ToString() & "\", frmMain.jkPATH.Text & "\Mods\UseTheseMods\", ".gob")
 
         Next
         ' This removes every top-level file in Resource\Cog, not only ones copied from Cogs.
@@ -16,7 +16,7 @@ Module LaunchJK
 
 
         For i As Integer = 0 To frmMain.cogList.CheckedItems.Count - 1
-            MoveFiles(frmMain.jkPATH.Text & "\Cogs\" & frmMain.cogList.CheckedItems(i).ToString() & "\", frmMain.jkPATH.Text & "\Resource\Cog\", ".cog")
+            CopyFiles(frmMain.jkPATH.Text & "\Cogs\" & frmMain.cogList.CheckedItems(i).ToString() & "\", frmMain.jkPATH.Text & "\Resource\Cog\", ".cog")
         Next
 
 

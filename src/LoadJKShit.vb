@@ -46,7 +46,7 @@ Module LoadJKShit
     End Sub
 
 
-    Public Sub MoveFiles(ByVal FolderPath As String, ByVal DestinationFolder As String, ByVal FileTypes As String)
+    Public Sub CopyFiles(ByVal FolderPath As String, ByVal DestinationFolder As String, ByVal FileTypes As String)
         Dim srcFolder As New System.IO.DirectoryInfo(FolderPath)
 
         'Select the files inside a folder

@@ -22,7 +22,7 @@ Module LaunchJK
 
         Dim startInfo As New ProcessStartInfo
         startInfo.FileName = frmMain.jkPATH.Text & "\jk.exe"
-        If CInt(frmMain.CheckBox1.Checked) = True Then
+        If frmMain.CheckBox1.Checked = True Then
             startInfo.Arguments = " -windowgui"
         End If
 
@@ -33,8 +33,7 @@ Module LaunchJK
         startInfo.WorkingDirectory = frmMain.jkPATH.Text
         startInfo.UseShellExecute = True
 
-        Dim newinstance As Process
-        newinstance = Process.Start(startInfo)
+        Process.Start(startInfo)
 
     End Sub
 

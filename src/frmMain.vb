@@ -1,20 +1,20 @@
 Public Class frmMain
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.BackColor = Color.Transparent
         Label2.BackColor = Color.Transparent
 
         ' A missing value comes back as Nothing, which compares equal to "" here, so a first run
         ' and a stored empty path both take this branch.
-        Dim pathExists As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "JKPATH", Nothing)
-        If pathExists = "" Then
+        Dim storedPath As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "JKPATH", Nothing)
+        If storedPath = "" Then
             My.Computer.Registry.CurrentUser.CreateSubKey("Software\JKModCommander").Close()
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\JKModCommander", "WINDOWGUI", "1")
             MsgBox("Need to select folder containing jk.exe")
 
         Else
-            pathExists = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "JKPATH", Nothing)
-            jkPATH.Text = pathExists.ToString
+            storedPath = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "JKPATH", Nothing)
+            jkPATH.Text = storedPath.ToString
 
             Dim windowGUI As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\JKModCommander", "WINDOWGUI", Nothing)
 
